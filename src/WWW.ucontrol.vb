@@ -139,6 +139,7 @@ Public Class WWW
         Windows.Forms.Application.DoEvents()
 
         ' Silent stops the underlying browser from showing its own dialog boxes.
+        On Error Resume Next
         wb.ActiveXInstance.Silent = True
 
         ' An empty URL marks the placeholder tab. It is always added at the end and is not
