@@ -165,30 +165,30 @@ Public Class WWW
 
 
     Private Sub btnBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBack.Click
-        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         On Error Resume Next
+        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         If wb IsNot Nothing Then
             wb.GoBack()
         End If
     End Sub
     Private Sub btnForward_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnForward.Click
-        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         On Error Resume Next
+        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         If wb IsNot Nothing Then
             wb.GoForward()
         End If
     End Sub
     Private Sub BtnRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnRefresh.Click
-        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         On Error Resume Next
+        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         If wb IsNot Nothing Then
             wb.Refresh()
         End If
     End Sub
 
     Private Sub BtnStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnStop.Click
-        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         On Error Resume Next
+        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         If wb IsNot Nothing Then
             wb.Stop()
         End If
@@ -229,9 +229,10 @@ Public Class WWW
                 PanelProgress.Visible = False
             Else
                 PanelProgress.Visible = True
-                ' Maximum is set before Value because Value must lie between Minimum and Maximum.
+                ' Maximum is set before Value because Value must lie between Minimum and Maximum;
+                ' the browser may report -1 or more than the maximum, so Value is kept in that range.
                 Progress.Maximum = e.MaximumProgress
-                Progress.Value = e.CurrentProgress
+                Progress.Value = Math.Min(Math.Max(e.CurrentProgress, Progress.Minimum), Progress.Maximum)
             End If
         End If
     End Sub
@@ -291,7 +292,7 @@ Public Class WWW
         Next
 
         ' Now apply new error handler to window
-        ref.AttachEventHandler("onerror", AddressOf EventErrorHandler)
+        AddHandler ref.Error, AddressOf Window_Error
         ref.AttachEventHandler("onunload", AddressOf EventNullHandler)
     End Sub
 
@@ -354,8 +355,8 @@ Public Class WWW
 
     Private Sub URL_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles URL.KeyDown
         If (e.KeyCode = Keys.Enter) Then
-            Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
             On Error Resume Next
+            Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
             If wb IsNot Nothing Then
                 wb.Navigate(URL.Text)
             End If
@@ -418,8 +419,8 @@ Public Class WWW
         ' The menu item's Text is the stored link. It is copied to the address bar before
         ' navigating, so the bar matches the tab even before Navigated fires.
         URL.Text = sender.text
-        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         On Error Resume Next
+        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         If wb IsNot Nothing Then
             wb.Navigate(URL.Text)
         End If
@@ -427,8 +428,8 @@ Public Class WWW
 
     Private Sub HomeMenuGoHome2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HomeMenuGoHome2.Click
         URL.Text = sender.text
-        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         On Error Resume Next
+        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         If wb IsNot Nothing Then
             wb.Navigate(URL.Text)
         End If
@@ -436,8 +437,8 @@ Public Class WWW
 
     Private Sub HomeMenuGoHome3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HomeMenuGoHome3.Click
         URL.Text = sender.text
-        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         On Error Resume Next
+        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         If wb IsNot Nothing Then
             wb.Navigate(URL.Text)
         End If
@@ -445,8 +446,8 @@ Public Class WWW
 
     Private Sub HomeMenuGoHome4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HomeMenuGoHome4.Click
         URL.Text = sender.text
-        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         On Error Resume Next
+        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)
         If wb IsNot Nothing Then
             wb.Navigate(URL.Text)
         End If
@@ -454,8 +455,8 @@ Public Class WWW
 
     Private Sub HomeMenuGoHome5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles HomeMenuGoHome5.Click
         URL.Text = sender.text
-        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)        
         On Error Resume Next
+        Dim wb As WebBrowser = TabControl.SelectedTab.Controls(0).Controls(0)        
         If wb IsNot Nothing Then
             wb.Navigate(URL.Text)
         End If
@@ -471,7 +472,8 @@ Public Class WWW
         tabp = TabControl.SelectedTab
         On Error Resume Next
         ' The selected tab may be the placeholder. Removing a page drops its browser and text box
-        ' along with it, and no other record of the tab is kept.
+        ' along with it, and no other record of the tab is kept, so the page is disposed with them.
         TabControl.TabPages.Remove(tabp)
+        tabp.Dispose()
     End Sub
 End Class

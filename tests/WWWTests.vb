@@ -133,6 +133,13 @@ Public Class WWWTests
         browser.TabControl.SelectTab(home)
         Assert.Equal("about:none", browser.URL.Text)
         Assert.False(browser.PanelProgress.Visible)
+        ' The browser may report a progress of -1 or beyond its maximum; the bar keeps in range.
+        Dim raise As Reflection.MethodInfo = GetType(WebBrowser).GetMethod("OnProgressChanged", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        raise.Invoke(home.Controls(0).Controls(0), {New WebBrowserProgressChangedEventArgs(-1, 100)})
+        Assert.True(browser.PanelProgress.Visible)
+        Assert.Equal(0, browser.Progress.Value)
+        raise.Invoke(home.Controls(0).Controls(0), {New WebBrowserProgressChangedEventArgs(150, 100)})
+        Assert.Equal(100, browser.Progress.Value)
     End Sub
 
     <Fact>
@@ -141,5 +148,12 @@ Public Class WWWTests
         Dim home As TabPage = browser.TabControl.SelectedTab
         browser.btnClose.PerformClick()
         Assert.False(browser.TabControl.TabPages.Contains(home))
+        ' With every tab closed, the toolbar and the links find no browser and do nothing.
+        While browser.TabControl.TabCount > 0
+            browser.btnClose.PerformClick()
+        End While
+        browser.BtnRefresh.PerformClick()
+        browser.HomeContextMenuStrip.Items("HomeMenuGoHome2").PerformClick()
+        Assert.Equal(Link(browser, 2), browser.URL.Text)
     End Sub
 End Class
