@@ -262,8 +262,8 @@ Public Class WWW
     End Sub
 
     Private Sub EventErrorHandler(ByVal sender As Object, ByVal e As EventArgs)
-        Dim E2 As HtmlElementErrorEventArgs = CType(e, HtmlElementErrorEventArgs)
-        E2.Handled = True
+        Dim errorArgs As HtmlElementErrorEventArgs = CType(e, HtmlElementErrorEventArgs)
+        errorArgs.Handled = True
         Return
     End Sub
 
@@ -287,8 +287,8 @@ Public Class WWW
     Private Sub NeutralizeFrame(ByRef ref As System.Windows.Forms.HtmlWindow)
         If ref Is Nothing Then Exit Sub
         ' Neutralize all children control handlers
-        For Each element As HtmlWindow In ref.Frames
-            NeutralizeFrame(element)
+        For Each frame As HtmlWindow In ref.Frames
+            NeutralizeFrame(frame)
         Next
 
         ' Now apply new error handler to window
